@@ -1095,7 +1095,7 @@ Public Class NS_DrugMarking
         InitializeDrugList("HIGHRISK")
         _genFun.RunScript(Me, "HideAllRemarkRow()", False)
     End Sub
-    <WebMethod()>
+    <WebMethod(EnableSession:=True)>
     Public Shared Function GetDVUserAuth(ByVal UserName As String, ByVal Pwd As String) As String
         Dim objUserBll As New UserProfileBLL
         Dim objUserDto As New UserProfileDto

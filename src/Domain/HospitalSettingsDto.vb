@@ -1,0 +1,5 @@
+Namespace Cylaza.Mediware.CAS.Domain
+    Public Class HospitalSettingsDto
+        Public Property AutoDrugSChedule As String
+    End Class
+End Namespace
