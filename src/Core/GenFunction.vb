@@ -25,7 +25,8 @@ Namespace Cylaza.Mediware.CAS.Core
             If bOnReady Then
                 sScript = "$(function () { " & sScript & " });"
             End If
-            ScriptManager.RegisterStartupScript(oPage, oPage.GetType(), Guid.NewGuid().ToString(), sScript, True)
+            ' Startup scripts are written one after the other, so each one ends its own statement.
+            ScriptManager.RegisterStartupScript(oPage, oPage.GetType(), Guid.NewGuid().ToString(), sScript & ";" & vbCrLf, True)
         End Sub
 
         Public Sub AddToLogFile(ByVal sMessage As String, ByVal ex As Exception, ByVal sUserCode As String, ByVal sModule As String)

@@ -1,0 +1,1 @@
+This page is precompiled: bin/App.dll serves it.
