@@ -17,7 +17,8 @@ INSERT INTO item VALUES
     ('MORPH',   'Morphine Sulphate Injection',   '10 mg',   'MG',  'INJ', 'N', 'Y', 0),
     ('CEFTRI',  'Ceftriaxone 1 g Injection',     '1 g',     'VIAL','INJ', 'N', 'N', 0),
     ('ONDAN',   'Ondansetron 4 mg Tablet',       '4 mg',    'TAB', 'TAB', 'N', 'N', 0),
-    ('PANTO',   'Pantoprazole 40 mg Tablet',     '40 mg',   'TAB', 'TAB', 'N', 'N', 0);
+    ('PANTO',   'Pantoprazole 40 mg Tablet',     '40 mg',   'TAB', 'TAB', 'N', 'N', 0),
+    ('TTOX',    'Tetanus Toxoid Injection',      '0.5 ml',  'ML',  'INJ', 'N', 'N', 0);
 
 INSERT INTO prescription VALUES
     (1, 'IP0001', 'PARA500', '1',  '06:00,12:00,18:00,24:00', 'Oral', 'After food', 5, 'D', 'N', 'N'),
@@ -26,7 +27,8 @@ INSERT INTO prescription VALUES
     (4, 'IP0001', 'CEFTRI',  '1',  'Stat',                    'Intravenous', NULL, 1, 'D', 'Y', 'N'),
     (5, 'IP0001', 'ONDAN',   '1',  'When nauseous',           'Oral', NULL, 3, 'D', 'N', 'Y'),
     (6, 'IP0002', 'PANTO',   '1',  'Before breakfast',        'Oral', NULL, 2, 'W', 'N', 'N'),
-    (7, 'IP0002', 'PARA500', '1',  '08:00,20:00',             'Oral', NULL, 3, 'D', 'N', 'N');
+    (7, 'IP0002', 'PARA500', '1',  '08:00,20:00',             'Oral', NULL, 3, 'D', 'N', 'N'),
+    (8, 'IP0002', 'TTOX',    '1',  'Stat',                    'Intramuscular', NULL, 1, 'D', 'Y', 'N');
 
 -- now, truncated to the minute, as the point every dose is placed from
 INSERT INTO drug_schedule (pdc_slno, ptd_datetime, ptc_given, given_time, given_uscode, given_remarks)
@@ -42,12 +44,14 @@ FROM (VALUES
     (2, interval '4 hours',       'N', NULL),
     (3, interval '-20 minutes',   'N', NULL),
     (4, interval '-2 hours',      'N', NULL),
+    (5, interval '-4 hours',      'Y', NULL),
     (5, interval '3 hours',       'N', NULL),
     (6, interval '-1 hour',       'Y', NULL),
     (6, interval '-50 minutes',   'N', NULL),
     (6, interval '3 hours',       'N', NULL),
     (7, interval '-40 minutes',   'N', NULL),
-    (7, interval '-10 minutes',   'N', NULL)
+    (7, interval '-10 minutes',   'N', NULL),
+    (8, interval '-1 hour',       'Y', NULL)
 ) AS dose(p, d, g, r);
 
 INSERT INTO vital_signs (ip_no, vtd_date, user_code, temperature, farenheat, pulse, respiration, sbp, dbp, spo2, weight, height) VALUES
