@@ -28,6 +28,7 @@ build() {
 
 database() {
     pg_ctlcluster $PGCLUSTER status > /dev/null || pg_ctlcluster $PGCLUSTER start
+    export PGOPTIONS='-c client_min_messages=warning'
     local psql="runuser -u postgres -- psql -q -v ON_ERROR_STOP=1"
     $psql -tAc "SELECT 1 FROM pg_roles WHERE rolname = 'drugmarking'" | grep -q 1 ||
         $psql -c "CREATE ROLE drugmarking LOGIN PASSWORD 'drugmarking'"
@@ -35,7 +36,7 @@ database() {
         $psql -c "CREATE DATABASE drugmarking OWNER drugmarking"
     $psql -d drugmarking -c "CREATE EXTENSION IF NOT EXISTS pgcrypto"
     PGPASSWORD=drugmarking psql -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -U drugmarking -d drugmarking \
-        -c "SET client_min_messages = warning" -f db/schema.sql -f db/seed.sql
+        -f db/schema.sql -f db/seed.sql
 }
 
 start() {
