@@ -141,6 +141,7 @@ Public Class DrugMarkingTests
     <Fact>
     Public Sub UserVerification_SavesTheVerifiedUserAsMarker()
         Dim page As PageClient = OpenAt(Patient2 & "&UserVer=Y", "rdBtn_ListAll")
+        Assert.Contains("var sUserVer = 'Y';", page.Html)
         Dim answer As String = page.PageMethod("GetDVUserAuthDirect", "nurse2", "nurse2")
         Assert.Contains("<UserCode>U02</UserCode>", answer)
         Dim row As String = page.Row(7, -10)
