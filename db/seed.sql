@@ -50,13 +50,17 @@ FROM (VALUES
     (6, interval '-50 minutes',   'N', NULL),
     (6, interval '3 hours',       'N', NULL),
     (7, interval '-40 minutes',   'N', NULL),
+    (7, interval '-25 minutes',   'N', NULL),
     (7, interval '-10 minutes',   'N', NULL),
     (8, interval '-1 hour',       'Y', NULL)
 ) AS dose(p, d, g, r);
 
+-- user_code NULL: an entry whose recorder is not known
 INSERT INTO vital_signs (ip_no, vtd_date, user_code, temperature, farenheat, pulse, respiration, sbp, dbp, spo2, weight, height) VALUES
     ('IP0001', localtimestamp - interval '8 hours', 'U01', 37.2, 99.0, 82, 18, 130, 85, 97, 72.5, 170),
     ('IP0001', localtimestamp - interval '4 hours', 'U02', 0, 0, 88, 0, 0, 0, 96, 0, 0),
+    ('IP0001', localtimestamp - interval '1 hour', NULL, 37.6, 99.7, 90, 18, 0, 0, 98, 0, 0),
     ('IP0002', localtimestamp - interval '6 hours', 'U01', 36.8, 98.2, 76, 16, 118, 76, 99, 58, 162);
 INSERT INTO vital_signs (ip_no, vtd_date, user_code, etco2, pco2, hco3, cvp, ph, rbs) VALUES
-    ('IP0001', localtimestamp - interval '2 hours', 'U02', 35, 40, 24, 8, 7.40, 142);
+    ('IP0001', localtimestamp - interval '2 hours', 'U02', 35, 40, 24, 8, 7.40, 142),
+    ('IP0001', localtimestamp - interval '1 hour', NULL, 36, 41, 25, 9, 7.36, 150);

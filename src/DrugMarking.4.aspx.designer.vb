@@ -65,7 +65,7 @@ Partial Public Class ns_drugmarking_aspx
     Public Sub __DataBind__control176(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
-        target.SetDataBoundString(0, System.Convert.ToString(IIf(IsDBNull(container.DataItem("USERNAME")), "", "By " & StrConv(CStr(container.DataItem("USERNAME")), VbStrConv.ProperCase)), System.Globalization.CultureInfo.CurrentCulture))
+        target.SetDataBoundString(0, System.Convert.ToString(If(IsDBNull(container.DataItem("USERNAME")), "", "By " & StrConv(CStr(container.DataItem("USERNAME")), VbStrConv.ProperCase)), System.Globalization.CultureInfo.CurrentCulture))
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()>

@@ -82,7 +82,7 @@ Namespace ASP
             ' A DBNull user name leaves the cell blank. Any other value gets a "By " prefix and
             ' proper casing, so "NIGHT NURSE" becomes "By Night Nurse". Proper casing also
             ' lowercases the rest of each word, so mixed-case names are altered.
-            target.SetDataBoundString(0, System.Convert.ToString(IIf(IsDBNull(Container.DataItem("USERNAME")), "", "By " & StrConv((Container.DataItem("USERNAME")), VbStrConv.ProperCase)), System.Globalization.CultureInfo.CurrentCulture))
+            target.SetDataBoundString(0, System.Convert.ToString(If(IsDBNull(Container.DataItem("USERNAME")), "", "By " & StrConv((Container.DataItem("USERNAME")), VbStrConv.ProperCase)), System.Globalization.CultureInfo.CurrentCulture))
         End Sub
 
         <System.Diagnostics.DebuggerNonUserCode()>

@@ -116,7 +116,9 @@ Public Class NS_DrugMarking
                 If IsDBNull(oDtPatUpdt.Rows(0)("BedNo")) = False Then
                     divLbl_BedNo.InnerText = (oDtPatUpdt.Rows(0)("BedNo"))
                 End If
-                divLbl_RoomType.InnerText = oDtPatUpdt.Rows(0)("RoomType")
+                If IsDBNull(oDtPatUpdt.Rows(0)("RoomType")) = False Then
+                    divLbl_RoomType.InnerText = oDtPatUpdt.Rows(0)("RoomType")
+                End If
                 If IsDBNull(oDtPatUpdt.Rows(0)("BedCode")) = False Then
                     hdnBedCode.Value = oDtPatUpdt.Rows(0)("BedCode")
                 End If
@@ -196,7 +198,7 @@ Public Class NS_DrugMarking
 
             Dim objDrugBLL As New DrugBLL
             Dim dtDrugPatientList As DataTable = New DataTable
-            If Request("AllPatients") Is Nothing AndAlso Not Request("IpNo") Is Nothing Then
+            If Request("AllPatient") Is Nothing AndAlso Not Request("IpNo") Is Nothing Then
                 dtDrugPatientList = objDrugBLL.GetDrugForPatietTodayList(Session("OutletCode").ToString.Trim(), Request("IpNo"), _filter)
             Else
 
@@ -340,9 +342,11 @@ Public Class NS_DrugMarking
             For index As Integer = 0 To rptr_DrugMarking.Items.Count - 1 Step 1
                 objDrugMarking = New DrugMarkingDto
                 If Not DirectCast(rptr_DrugMarking.Items(index).FindControl("hdnGiven"), HtmlInputHidden).Value = "R" Then
-                    If Request("UserVer") = "Y" Then
-                        objDrugMarking.MarkedUser = DirectCast(rptr_DrugMarking.Items(index).FindControl("hdnMarkedUser"), HtmlInputHidden).Value
-                        objDrugMarking.UserCode = DirectCast(rptr_DrugMarking.Items(index).FindControl("hdnMarkedUserCode"), HtmlInputHidden).Value
+                    ' a marking user counts only when GetDVUserAuthDirect accepted that user in this session
+                    Dim sMarkedUserCode As String = DirectCast(rptr_DrugMarking.Items(index).FindControl("hdnMarkedUserCode"), HtmlInputHidden).Value
+                    If Request("UserVer") = "Y" AndAlso Not IsNothing(Session("UserVer" & sMarkedUserCode)) Then
+                        objDrugMarking.MarkedUser = Session("UserVer" & sMarkedUserCode)
+                        objDrugMarking.UserCode = sMarkedUserCode
                     Else
                         objDrugMarking.MarkedUser = Session("UserName")
                         objDrugMarking.UserCode = Session("UserCode")
@@ -650,7 +654,10 @@ Public Class NS_DrugMarking
                             isValidated = True
                             If (DirectCast(rptr_DrugMarking.Items(index).FindControl("hdnDblVerifReq"), HtmlInputHidden).Value = "Y" Or DirectCast(rptr_DrugMarking.Items(index).FindControl("hdnControlledDrug"), HtmlInputHidden).Value = "Y") AndAlso DirectCast(rptr_DrugMarking.Items(index).FindControl("hdnRejected"), HtmlInputHidden).Value <> "R" Then
                                 ' if it is primary screen 
-                                If Not (hidVerify.Value = "S") And Not (hidDoubleVerify.Value = "S") Then
+                                ' the verifier GetDVUserAuth accepted in this session, for this one marking
+                                Dim sDblVerifUser As String = Session("DblVerifUserCode")
+                                Session.Remove("DblVerifUserCode")
+                                If Not (hidVerify.Value = "S") And Not (hidDoubleVerify.Value = "S") OrElse String.IsNullOrEmpty(sDblVerifUser) OrElse sDblVerifUser <> DirectCast(rptr_DrugMarking.Items(index).FindControl("hdnDblVerifUserCode"), HtmlInputHidden).Value Then
                                     genFun.RunScript(Me, "ShowError('Warning','Medicine Requires Double Verification');", False)
                                     hdnsavestat.Value = "Y"
                                     isValidated = False
@@ -1118,6 +1125,7 @@ Public Class NS_DrugMarking
 
                 Else
                     If objDrugBll.ChkUserPermission(objUserDto.UserCode) Then
+                        HttpContext.Current.Session("DblVerifUserCode") = objUserDto.UserCode
                         oDr("UserCode") = objUserDto.UserCode
                         oDr("Auth") = "Y"
                         oDr("ErrMsg") = ""
@@ -1147,7 +1155,7 @@ Public Class NS_DrugMarking
 
         Return sRetXml
     End Function
-    <WebMethod()>
+    <WebMethod(EnableSession:=True)>
     Public Shared Function GetDVUserAuthDirect(ByVal UserName As String, ByVal Pwd As String) As String
         Dim objUserBll As New UserProfileBLL
         Dim objUserDto As New UserProfileDto
@@ -1163,6 +1171,7 @@ Public Class NS_DrugMarking
             objUserDto = objUserBll.ValidateUser(UserName, Pwd)
             If Not String.IsNullOrEmpty(objUserDto.UserCode) Then
                 If objDrugBll.ChkUserPermission(objUserDto.UserCode) Then
+                    HttpContext.Current.Session("UserVer" & objUserDto.UserCode) = objUserDto.UserName
                     oDr("UserCode") = objUserDto.UserCode
                     oDr("Auth") = "Y"
                     oDr("ErrMsg") = ""

@@ -24,6 +24,9 @@ Public Class DrugMarkingTests
         Assert.Matches("id=""divLbl_Weight""[^>]*>72\.50<", page.Html)
         Assert.Contains("37.2&#8451;", page.Html)
         Assert.Contains("By Ben Joseph", page.Html)
+        ' the newest entries in both vitals tables have no recorder
+        Assert.Contains("37.6&#8451;", page.Html)
+        Assert.Matches(">\s*7\.36\s*<", page.Html)
         Assert.Contains("Medications Listed Upto ", page.Html)
         Assert.Equal("rdBtn_Present", page.Value("GridFilter"))
         Assert.All(page.Rows(), Sub(r) Assert.Equal(DateTime.Today, page.Scheduled(r).Date))
@@ -118,11 +121,21 @@ Public Class DrugMarkingTests
 
         Dim row As String = page.Row(3, -20)
         Dim scheduled As DateTime = page.Scheduled(row)
+        Dim verified As String() = {"hidDoubleVerify", "S", row & "$chkDblVerif", "on", row & "$hdnDblVerifChk", "Y", row & "$hdnDblVerifUserCode", "U02"}
+        page.Click(row, "ListingEdit", verified)
+        Assert.Contains("Medicine Requires Double Verification", page.Html)
+        Assert.Equal("N", page.Value(row & "$hdnGiven"))
+
         Dim answer As String = page.PageMethod("GetDVUserAuth", "nurse2", "nurse2")
         Assert.Contains("<Auth>Y</Auth>", answer)
         Assert.Contains("<UserCode>U02</UserCode>", answer)
-        page.Click(row, "ListingEdit", "hidDoubleVerify", "S", row & "$chkDblVerif", "on", row & "$hdnDblVerifChk", "Y", row & "$hdnDblVerifUserCode", "U02")
+        page.Click(row, "ListingEdit", verified)
         Assert.Equal("Y", page.Value(row & "$hdnGiven"))
+        ' one verification serves one marking
+        Dim other As String = page.Row(2, -30)
+        page.Click(other, "ListingEdit", "hidDoubleVerify", "S", other & "$hdnDblVerifChk", "Y", other & "$hdnDblVerifUserCode", "U02")
+        Assert.Contains("Medicine Requires Double Verification", page.Html)
+        Assert.Equal("N", page.Value(other & "$hdnGiven"))
         page.Save()
         Assert.Equal("Y", PageClient.Stored("ptc_given", 3, scheduled))
         Assert.Equal("Y", PageClient.Stored("dbl_verif_chk", 3, scheduled))
@@ -147,9 +160,14 @@ Public Class DrugMarkingTests
         Dim row As String = page.Row(7, -10)
         Dim scheduled As DateTime = page.Scheduled(row)
         page.Click(row, "ListingEdit", row & "$hdnMarkedUser", "BEN JOSEPH", row & "$hdnMarkedUserCode", "U02")
+        ' a user who did not verify is not taken from the form
+        Dim other As String = page.Row(7, -25)
+        Dim otherScheduled As DateTime = page.Scheduled(other)
+        page.Click(other, "ListingEdit", other & "$hdnMarkedUser", "CARA D'SOUZA", other & "$hdnMarkedUserCode", "U03")
         page.Save()
         Assert.Equal("Y", PageClient.Stored("ptc_given", 7, scheduled))
         Assert.Equal("U02", PageClient.Stored("given_uscode", 7, scheduled))
+        Assert.Equal("U01", PageClient.Stored("given_uscode", 7, otherScheduled))
     End Sub
 
     <Fact>
