@@ -78,15 +78,12 @@ Public Class NS_DrugMarking
         Try
             Dim oInpatientBll As New InPatientBLL
             Dim oDtPatUpdt As System.Data.DataTable
-            oDtPatUpdt = New System.Data.DataTable
             Dim strParam As String = ""
             If Not Request("IpNo") Is Nothing Then
                 oDtPatUpdt = oInpatientBll.GetInPatientInfo(Request.QueryString("IpNo").ToString)
-                Dim genFunc As GenFunction
                 divLbl_pId.InnerText = Request.QueryString("Pt_No").ToString
                 divLbl_IpNo.InnerText = Request.QueryString("IpNo").ToString
-                genFunc = New GenFunction
-                divLbl_AdmitDate.InnerText = genFunc.GetDateString(oDtPatUpdt.Rows(0)("AdmitDate"), "dd/MM/yyyy hh:mm:ss tt")
+                divLbl_AdmitDate.InnerText = _genFun.GetDateString(oDtPatUpdt.Rows(0)("AdmitDate"), "dd/MM/yyyy hh:mm:ss tt")
                 strParam = strParam & oDtPatUpdt.Rows(0)("Gender") + "/ "
                 If Not IsDBNull(oDtPatUpdt.Rows(0)("YearAge")) AndAlso oDtPatUpdt.Rows(0)("YearAge") > 0 Then
                     If Not strParam = "" Then
@@ -483,10 +480,10 @@ Public Class NS_DrugMarking
         If Not IsPostBack Then
             SetPageSettingFromParameter()
 
-            Dim LstHstDto As New HospitalSettingsDto
+            Dim objHospitalSettings As HospitalSettingsDto
             Dim objSettingBll As New SettingsBLL()
-            LstHstDto = objSettingBll.GetHospitalSettings()
-            hdnAutoDrugSchedule.Value = LstHstDto.AutoDrugSChedule
+            objHospitalSettings = objSettingBll.GetHospitalSettings()
+            hdnAutoDrugSchedule.Value = objHospitalSettings.AutoDrugSChedule
 
             Dim objDrugBLL As New DrugBLL
             hdnHospitalSettingTimeFrame.Value = Convert.ToInt16(objDrugBLL.CheckNursesTimeToMarkDrug(Session("HoCode")))
@@ -668,7 +665,7 @@ Public Class NS_DrugMarking
                             If isValidated Then
                                 hidVerify.Value = ""
                                 If (DirectCast(rptr_DrugMarking.Items(index).FindControl("hdnGiven"), HtmlInputHidden).Value = "Y") Then
-                                    Dim dtSysDateTime As DateTime = System.DateTime.Now.ToString("hh:mm:ss tt", CultureInfo.InvariantCulture)
+                                    Dim dtSysDateTime As DateTime
                                     Dim dtdbTime As DateTime
                                     Dim dbTime As String = DirectCast(rptr_DrugMarking.Items(index).FindControl("hdnDrugTime"), HtmlInputHidden).Value
                                     dtSysDateTime = DateTime.ParseExact(System.DateTime.Now.ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture), "dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
@@ -714,7 +711,6 @@ Public Class NS_DrugMarking
                                         rowDrug("PTC_GIVEN") = DirectCast(rptr_DrugMarking.Items(index).FindControl("hdnGiven"), HtmlInputHidden).Value
                                         hdnsavestat.Value = "Y"
                                     ElseIf Not String.IsNullOrEmpty(DirectCast(rptr_DrugMarking.Items(index).FindControl("txtGivenTime"), HtmlInputText).Value) Then
-                                        Dim strDateOnly As String = DbDtTm.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
                                         Dim strAlttime As String = DirectCast(rptr_DrugMarking.Items(index).FindControl("hdnAltTime"), HtmlInputHidden).Value
                                         Dim dtAlttime As DateTime = DateTime.ParseExact(strAlttime, "dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
                                         If DbDtTm < dtAlttime Or dtAlttime > dtNextFromDb Then
@@ -732,10 +728,8 @@ Public Class NS_DrugMarking
                                             hdnsavestat.Value = "Y"
                                         End If
                                     Else
-                                        Dim strDrugTime As String = CType(rptr_DrugMarking.Items(index).FindControl("hdnDrugTime"), HtmlInputHidden).Value
-                                        Dim dtstrAlttime As DateTime = DateTime.ParseExact(strItemDtTm, "dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
-                                        rowDrug("GivenTime") = dtstrAlttime.ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
-                                        rowDrug("GivenTime24") = dtstrAlttime.ToString("dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture)
+                                        rowDrug("GivenTime") = DbDtTm.ToString("dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
+                                        rowDrug("GivenTime24") = DbDtTm.ToString("dd/MM/yyyy HH:mm:ss", CultureInfo.InvariantCulture)
 
                                         rowDrug("PTC_GIVEN") = "Y"
                                     End If
@@ -1038,17 +1032,15 @@ Public Class NS_DrugMarking
 
             If (Convert.ToInt32(hdnHospitalSettingTimeFrame.Value) > 0) Then
                 Dim dtDrugTime As DateTime
-                Dim dblLnTime As DateTime
+                Dim dtMarkFrom As DateTime
                 Dim Dtsystem As DateTime
-                Dim objGenFunc As GenFunction
                 Dtsystem = System.DateTime.Now
-                objGenFunc = New GenFunction
                 dtDrugTime = DateTime.ParseExact(DirectCast(e.Item.FindControl("hdnDrugTime"), HtmlInputHidden).Value, "dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
 
                 If dtDrugTime <> Nothing Then
-                    dblLnTime = dtDrugTime.AddHours(Convert.ToInt32(-hdnHospitalSettingTimeFrame.Value))
+                    dtMarkFrom = dtDrugTime.AddHours(Convert.ToInt32(-hdnHospitalSettingTimeFrame.Value))
                 End If
-                If dblLnTime > Dtsystem Then
+                If dtMarkFrom > Dtsystem Then
                     If Not DirectCast(e.Item.FindControl("hdnSOS"), HtmlInputHidden).Value = "Y" Then
                         DirectCast(e.Item.FindControl("ListingEdit"), ImageButton).Visible = False
                         DirectCast(e.Item.FindControl("chkDblVerif"), HtmlInputCheckBox).Visible = False
@@ -1058,7 +1050,6 @@ Public Class NS_DrugMarking
 
             Dim strItemDtTm As String = DirectCast(e.Item.FindControl("hdnDrugTime"), HtmlInputHidden).Value
             Dim DbDtTm As DateTime = DateTime.ParseExact(strItemDtTm, "dd/MM/yyyy hh:mm:ss tt", CultureInfo.InvariantCulture)
-            Dim objDrugBLL As New DrugBLL
             Dim LineTimeFrame As Integer = Val(hdnHospitalSettingTimeFrame.Value)
             If LineTimeFrame <= 0 Then
                 LineTimeFrame = 10000
