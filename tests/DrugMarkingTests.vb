@@ -1,8 +1,8 @@
 Imports System.Globalization
 
 ''' <summary>
-''' The jobs of the Drug Marking page over HTTP against the started site and its sample ward
-''' (db/seed.sql). Each test works on doses no other test changes.
+''' What nurses do on the Drug Marking page, over HTTP against the started site and its sample
+''' ward (db/seed.sql). Each test works on doses no other test changes.
 ''' </summary>
 Public Class DrugMarkingTests
     Private Const Patient1 As String = "IpNo=IP0001&Pt_No=PT1001"
